@@ -74,7 +74,7 @@ Public Class AutoDetectTests
 
     <Fact>
     Public Sub MatchingLog_StaysOpenShowingTheDetails()
-        Dim log = String.Join(vbLf, Logged) & vbLf
+        Dim log = String.Join(vbLf, Logged)
         ShowForm(log)
         Assert.False(Form.IsDisposed)
         Assert.Equal({"Model 7 Desk", "SN 0042 A", "Test OS 11 Pro", "Product:", "Identnumber:", "Operating System:"},
