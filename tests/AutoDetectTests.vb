@@ -25,6 +25,9 @@ Public Class AutoDetectTests
         File.WriteAllText(Path.Combine(Root, "etc/os-release"), "NAME=Test" & vbLf & "PRETTY_NAME=""Test OS 11 Pro""" & vbLf)
         Environment.SetEnvironmentVariable("WMI_ROOT", Root)
         Environment.SetEnvironmentVariable("BROWSER_LOG", BrowserLog)
+    End Sub
+
+    Shared Sub New()
         Dim stubs = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../stubs"))
         Environment.SetEnvironmentVariable("PATH", stubs & ":" & Environment.GetEnvironmentVariable("PATH"))
     End Sub
