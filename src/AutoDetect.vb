@@ -20,8 +20,10 @@ Public Class AutoDetect
     End Sub
     Private Sub MainFrame_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MainFrame.Paint
         Dim g = e.Graphics
-        g.DrawString("Product", New Font("Arial", 18), Brushes.White, 24, 25)
-        g.DrawString("Support", New Font("Arial", 18), Brushes.White, 24, 60)
+        Using headline As New Font("Arial", 18)
+            g.DrawString("Product", headline, Brushes.White, 24, 25)
+            g.DrawString("Support", headline, Brushes.White, 24, 60)
+        End Using
     End Sub
     ''' <summary>
     ''' Reads the machine details, shows them, and opens the support page only when they differ from
@@ -34,19 +36,23 @@ Public Class AutoDetect
         Dim Loop_V As Integer
         Dim Datei As String
         Dim Zeile As String
-        Dim searcher As New Management.ManagementObjectSearcher(
+        Using searcher As New Management.ManagementObjectSearcher(
                               "root\CIMV2", "SELECT IdentifyingNumber,Name FROM Win32_ComputerSystemProduct")
 
-        ' Only the last row returned is kept. No rows leaves the value empty.
-        For Each queryObj As ManagementObject In searcher.Get()
-            Identnumber = queryObj("IdentifyingNumber").ToString()
-            Product = queryObj("Name").ToString()
-        Next
-        Dim searcher2 As New Management.ManagementObjectSearcher(
+            ' Only the last row returned is kept. No rows leaves the value empty.
+            For Each queryObj As ManagementObject In searcher.Get()
+                Identnumber = queryObj("IdentifyingNumber").ToString()
+                Product = queryObj("Name").ToString()
+                queryObj.Dispose()
+            Next
+        End Using
+        Using searcher2 As New Management.ManagementObjectSearcher(
                               "root\CIMV2", "SELECT Caption FROM Win32_OperatingSystem")
-        For Each queryObj2 As ManagementObject In searcher2.Get()
-            OS = queryObj2("Caption").ToString()
-        Next
+            For Each queryObj2 As ManagementObject In searcher2.Get()
+                OS = queryObj2("Caption").ToString()
+                queryObj2.Dispose()
+            Next
+        End Using
         IdentnumberData.Text = Identnumber
         ProductData.Text = Product
         OSData.Text = OS
@@ -135,23 +141,23 @@ Public Class AutoDetect
         End If
     End Sub
     Private Sub DownloadImage_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DownloadImage.Click
-        Call Process.Start("https://support.example/crosslink.asp?IDNr=" & Identnumber & "&OS=" & OS & "&Product=" & Product)
+        Call Process.Start("https://support.example/crosslink.asp?IDNr=" & Uri.EscapeDataString(Identnumber) & "&OS=" & Uri.EscapeDataString(OS) & "&Product=" & Uri.EscapeDataString(Product))
     End Sub
 
     Private Sub ContactImage_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContactImage.Click
-        Call Process.Start("https://support.example/crosslink.asp?IDNr=" & Identnumber & "&OS=" & OS & "&Product=" & Product & "&Action=Contact")
+        Call Process.Start("https://support.example/crosslink.asp?IDNr=" & Uri.EscapeDataString(Identnumber) & "&OS=" & Uri.EscapeDataString(OS) & "&Product=" & Uri.EscapeDataString(Product) & "&Action=Contact")
     End Sub
 
     Private Sub ProductImage_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ProductImage.Click
-        Call Process.Start("https://support.example/crosslink.asp?IDNr=" & Identnumber & "&OS=" & OS & "&Product=" & Product & "&Action=Product")
+        Call Process.Start("https://support.example/crosslink.asp?IDNr=" & Uri.EscapeDataString(Identnumber) & "&OS=" & Uri.EscapeDataString(OS) & "&Product=" & Uri.EscapeDataString(Product) & "&Action=Product")
     End Sub
 
     Private Sub CommunityImage_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CommunityImage.Click
-        Call Process.Start("https://support.example/crosslink.asp?IDNr=" & Identnumber & "&OS=" & OS & "&Product=" & Product & "&Action=Community")
+        Call Process.Start("https://support.example/crosslink.asp?IDNr=" & Uri.EscapeDataString(Identnumber) & "&OS=" & Uri.EscapeDataString(OS) & "&Product=" & Uri.EscapeDataString(Product) & "&Action=Community")
     End Sub
 
     Private Sub WarrantyImage_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles WarrantyImage.Click
-        Call Process.Start("https://support.example/crosslink.asp?IDNr=" & Identnumber & "&OS=" & OS & "&Product=" & Product & "&Action=Warranty")
+        Call Process.Start("https://support.example/crosslink.asp?IDNr=" & Uri.EscapeDataString(Identnumber) & "&OS=" & Uri.EscapeDataString(OS) & "&Product=" & Uri.EscapeDataString(Product) & "&Action=Warranty")
     End Sub
 
 End Class

@@ -5,6 +5,7 @@ Imports System.IO
 
 Namespace System.Management
     Public Class ManagementObjectSearcher
+        Inherits ComponentModel.Component
         Private ReadOnly Query As String
 
         Public Sub New(ByVal scope As String, ByVal queryString As String)
@@ -44,6 +45,7 @@ Namespace System.Management
     End Class
 
     Public Class ManagementObject
+        Inherits ComponentModel.Component
         Private ReadOnly Properties As Dictionary(Of String, Object)
 
         Friend Sub New(ByVal values As Dictionary(Of String, Object))
