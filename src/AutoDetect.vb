@@ -33,7 +33,7 @@ Public Class AutoDetect
         Identnumber = ""
         Product = ""
         OS = ""
-        Dim Loop_V As Integer
+        Dim LogChanged As Integer
         Dim Datei As String
         Dim Zeile As String
         Using searcher As New Management.ManagementObjectSearcher(
@@ -62,7 +62,7 @@ Public Class AutoDetect
         ' The browser code goes into the file name, e.g. "CR" gives Vendor_AutoDetection_CR.log in
         ' the temp folder.
         Datei = System.IO.Path.GetTempPath & "\" & "Vendor_AutoDetection" & "_" & Browser & ".log"
-        Loop_V = 0
+        LogChanged = 0
         Zeile = ""
         InputProduct = ""
         InputIdentnumber = ""
@@ -88,18 +88,18 @@ Public Class AutoDetect
 
             End Using
             '****************************************
-            If InputProduct.Trim().Replace(" ", "") <> "Product:" & Product.Trim().Replace(" ", "") Then Loop_V = 1
-            ' Any mismatch on the three lines sets Loop_V to 1, which rewrites the log and opens
+            If InputProduct.Trim().Replace(" ", "") <> "Product:" & Product.Trim().Replace(" ", "") Then LogChanged = 1
+            ' Any mismatch on the three lines sets LogChanged to 1, which rewrites the log and opens
             ' the page again. A fully matching log opens nothing.
-            If InputIdentnumber.Trim().Replace(" ", "") <> "Identnumber:" & Identnumber.Trim().Replace(" ", "") Then Loop_V = 1
+            If InputIdentnumber.Trim().Replace(" ", "") <> "Identnumber:" & Identnumber.Trim().Replace(" ", "") Then LogChanged = 1
             ' Both sides have their spaces removed, so the "Operating System:" line written below
             ' compares as "OperatingSystem:".
-            If InputOS.Trim().Replace(" ", "") <> "OperatingSystem:" & OS.Trim().Replace(" ", "") Then Loop_V = 1
+            If InputOS.Trim().Replace(" ", "") <> "OperatingSystem:" & OS.Trim().Replace(" ", "") Then LogChanged = 1
 
         End If
         'fullfilling Webpage
         '***********************************************
-        If System.IO.File.Exists(Datei) = False Or Loop_V = 1 Then
+        If System.IO.File.Exists(Datei) = False Or LogChanged = 1 Then
             '***********************************************
             Using sw As StreamWriter = New StreamWriter(Datei)
                 sw.WriteLine("Product:" & Product)
